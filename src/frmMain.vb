@@ -180,10 +180,9 @@ Public Class frmMain
         Try
             strSubKey = Registry.LocalMachine.OpenSubKey("Software")
             SubKey = strSubKey.OpenSubKey("FileDestroyer")
-            ' Val returns 0 for a missing or non-numeric value, and 0 falls back to 2 passes. If
-            ' the registry key is absent, the exception is caught and OverwritePasses keeps its
-            ' previous value.
-            OverwritePasses = Val(SubKey.GetValue("Passes"))
+            ' Val returns 0 for a missing key or value or a non-numeric value, and 0 falls back to
+            ' 2 passes.
+            OverwritePasses = Val(SubKey?.GetValue("Passes"))
             If OverwritePasses = Nothing Then OverwritePasses = 2
 
         Catch
