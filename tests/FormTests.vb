@@ -66,4 +66,10 @@ Public Class FormTests
         GetType(Control).GetMethod("OnClick", HIDDEN).Invoke(Main.lvFiles, {EventArgs.Empty})
         Assert.Equal("Windows Temporary Files Folder", Main.ToolTip1.GetToolTip(Main.lvFiles))
     End Sub
+
+    <Fact>
+    Public Sub HelpFileShipsBesideTheProgram()
+        Dim ProgramFolder As String = IO.Path.GetDirectoryName(New Uri(GetType(frmMain).Assembly.CodeBase).LocalPath)
+        Assert.True(IO.File.Exists(IO.Path.Combine(ProgramFolder, "Help.chm")))
+    End Sub
 End Class
