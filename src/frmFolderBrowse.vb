@@ -20,6 +20,7 @@ Public Class frmFolderBrowse
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         DialogResult = DialogResult.OK
         LastFolderLocation = DirectoryTreeView1.SelectedPath
+        _FolderPath = DirectoryTreeView1.SelectedPath
         Me.Close()
     End Sub
 

@@ -24,7 +24,7 @@ Public Class frmMain
     Dim CurrentListItem As Int16 = 0
     Dim UserCanceled As Boolean = False
 #Region " Main Subs"
-    Private WithEvents Timer As New Timers.Timer
+    Private WithEvents Timer As New Timers.Timer With {.SynchronizingObject = Me}
     Dim blnClose As Boolean = False
     ''' <summary>
     ''' Each tick lowers the opacity by 0.1. At 60 ms per tick, going from 1.0 to 0 takes 10 ticks,
@@ -34,6 +34,7 @@ Public Class frmMain
         Me.Opacity = Me.Opacity - 0.1
         If Me.Opacity = 0 Then
             blnClose = True
+            Timer.Enabled = False
             Close()
         End If
     End Sub
@@ -99,10 +100,14 @@ Public Class frmMain
             oShred.CancelOperation = False
             UserCanceled = False
             Button2.Text = "      Cancel"
-            ' Close and Remove are disabled so the list cannot change while the loop walks it by
-            ' index.
+            ' Close, Remove and the add buttons and drop are disabled so the list cannot change
+            ' while the loop walks it by index.
             Button8.Enabled = False
             Button6.Enabled = False
+            Button7.Enabled = False
+            Button1.Enabled = False
+            Button9.Enabled = False
+            lvFiles.AllowDrop = False
             Me.Cursor = Cursors.WaitCursor
             ' Shredding runs on its own thread. This keeps the form responsive, so the Cancel
             ' click can set CancelOperation while the loop runs.
@@ -184,6 +189,8 @@ Public Class frmMain
             ' 2 passes.
             OverwritePasses = Val(SubKey?.GetValue("Passes"))
             If OverwritePasses = Nothing Then OverwritePasses = 2
+            SubKey?.Close()
+            strSubKey.Close()
 
         Catch
             MsgBox(Err.Description)
@@ -226,7 +233,7 @@ Public Class frmMain
                 ' must match those tags exactly. A row with an unknown tag is skipped with no work
                 ' done.
                 strType = lvFiles.Items(i).SubItems(1).Text
-                If lvFiles.Items(i).Checked = IsChecked Then
+                If Invoke(Function() lvFiles.Items(i).Checked) = IsChecked Then
                     Select Case strType
                         Case "File"
                             oShred.ShredFile(lvFiles.Items(i).Text, OverwritePasses, False, True)
@@ -256,16 +263,23 @@ Public Class frmMain
                     ' Cancellation is only checked here between items, after the Shredder call for
                     ' the current item returns.
                     If oShred.CancelOperation = IsChecked Then
-                        Button2.Text = "      Shred Files"
-                        Button8.Enabled = True
-                        Button6.Enabled = True
-                        Button2.Enabled = True
-                        Me.Cursor = Cursors.Default
-                        ' UserCanceled is set by oShred_CanceledOperation. When that handler has
-                        ' already shown the message, it is not shown a second time here.
-                        If UserCanceled = False Then MsgBox("Operation Cancelled!", MsgBoxStyle.Exclamation, "Information")
-                        lvFiles.Items.Clear()
-                        CurrentListItem = 0
+                        ' The controls are changed on the window's own thread.
+                        Invoke(Sub()
+                                   Button2.Text = "      Shred Files"
+                                   Button8.Enabled = True
+                                   Button6.Enabled = True
+                                   Button2.Enabled = True
+                                   Button7.Enabled = True
+                                   Button1.Enabled = True
+                                   Button9.Enabled = True
+                                   lvFiles.AllowDrop = True
+                                   Me.Cursor = Cursors.Default
+                                   ' UserCanceled is set by oShred_CanceledOperation. When that handler has
+                                   ' already shown the message, it is not shown a second time here.
+                                   If UserCanceled = False Then MsgBox("Operation Cancelled!", MsgBoxStyle.Exclamation, "Information")
+                                   lvFiles.Items.Clear()
+                                   CurrentListItem = 0
+                               End Sub)
                         Exit Sub
                     End If
                 Else
@@ -273,19 +287,39 @@ Public Class frmMain
                     ' itself. This keeps it equal to the row index i, so progress text lands on
                     ' the right row.
                     If CurrentListItem = lvFiles.Items.Count - 1 Then
-                        Button2.Text = "      Shred Files"
-                        Button8.Enabled = True
-                        Button6.Enabled = True
-                        Me.Cursor = Cursors.Default
-                        MsgBox("Finished Shredding")
-                        lvFiles.Items.Clear()
-                        CurrentListItem = 0
+                        Invoke(Sub()
+                                   Button2.Text = "      Shred Files"
+                                   Button8.Enabled = True
+                                   Button6.Enabled = True
+                                   Button7.Enabled = True
+                                   Button1.Enabled = True
+                                   Button9.Enabled = True
+                                   lvFiles.AllowDrop = True
+                                   Me.Cursor = Cursors.Default
+                                   MsgBox("Finished Shredding")
+                                   lvFiles.Items.Clear()
+                                   CurrentListItem = 0
+                               End Sub)
                     End If
                     CurrentListItem += 1
 
                 End If
             Next
-        Catch : End Try
+        Catch ex As Exception
+            ' An error stops the run: the controls come back and the error is shown.
+            Invoke(Sub()
+                       Button2.Text = "      Shred Files"
+                       Button8.Enabled = True
+                       Button6.Enabled = True
+                       Button2.Enabled = True
+                       Button7.Enabled = True
+                       Button1.Enabled = True
+                       Button9.Enabled = True
+                       lvFiles.AllowDrop = True
+                       Me.Cursor = Cursors.Default
+                       MsgBox(ex.Message, MsgBoxStyle.Critical)
+                   End Sub)
+        End Try
     End Sub
 #End Region
 #Region " Context Menu Routines"
@@ -297,9 +331,9 @@ Public Class frmMain
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         On Error Resume Next
         Dim pnt As New Drawing.Point
-        pnt.X = Button9.Top - 80
-        pnt.Y = Button9.Left
-        ContextMenu1.Show(Button9, pnt)
+        pnt.X = Button9.Left
+        pnt.Y = Button9.Top - 80
+        ContextMenu1.Show(Me, pnt)
     End Sub
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
         On Error Resume Next
@@ -442,12 +476,18 @@ Public Class frmMain
     ''' controls are restored and the list is cleared.
     ''' </summary>
     Private Sub oShred_Finished() Handles oShred.Finished
+        ' The Shredder raises its events on the shred thread; the list is changed on the window's.
+        If InvokeRequired Then Invoke(New MethodInvoker(AddressOf oShred_Finished)) : Exit Sub
         On Error Resume Next
         lvFiles.Items(CurrentListItem).SubItems(2).Text = "Finished..."
         If CurrentListItem = lvFiles.Items.Count - 1 Then
             Button2.Text = "      Shred Files"
             Button8.Enabled = True
             Button6.Enabled = True
+            Button7.Enabled = True
+            Button1.Enabled = True
+            Button9.Enabled = True
+            lvFiles.AllowDrop = True
             Me.Cursor = Cursors.Default
             MsgBox("Finished Shredding")
             lvFiles.Items.Clear()
@@ -456,6 +496,7 @@ Public Class frmMain
         CurrentListItem += 1
     End Sub
     Private Sub oShred_Progress(ByVal ProgressMess As String) Handles oShred.Progress
+        If InvokeRequired Then Invoke(New Action(Of String)(AddressOf oShred_Progress), ProgressMess) : Exit Sub
         Try
             lvFiles.Items(CurrentListItem).SubItems(2).Text = ProgressMess
         Catch ex As Exception
@@ -479,9 +520,9 @@ Public Class frmMain
                     Dim li As New ListViewItem
                     li.Text = strFiles(i)
                     li.Checked = True
-                    ' A dropped path with a dot after a backslash is tagged File, for example
-                    ' C:\a\b.txt. Anything else is tagged Folder, for example C:\a\b.
-                    If strFiles(i) Like "*\*.*" = True Then
+                    ' A dropped path that is a file is tagged File. Anything else is tagged Folder,
+                    ' whatever dots its name holds.
+                    If IO.File.Exists(strFiles(i)) = True Then
                         li.ImageIndex = 0
                         li.SubItems.Add("File")
                         li.SubItems.Add("")
@@ -574,11 +615,16 @@ Public Class frmMain
     ''' UserCanceled, so that branch does not repeat the message.
     ''' </summary>
     Private Sub oShred_CanceledOperation() Handles oShred.CanceledOperation
+        If InvokeRequired Then Invoke(New MethodInvoker(AddressOf oShred_CanceledOperation)) : Exit Sub
         On Error Resume Next
         Button2.Text = "      Shred Files"
         Button8.Enabled = True
         Button6.Enabled = True
         Button2.Enabled = True
+        Button7.Enabled = True
+        Button1.Enabled = True
+        Button9.Enabled = True
+        lvFiles.AllowDrop = True
         UserCanceled = True
         Me.Cursor = Cursors.Default
         MsgBox("Operation Cancelled!", MsgBoxStyle.Exclamation, "Information")

@@ -14,7 +14,7 @@ Public Class frmRegForm
     Inherits System.Windows.Forms.Form
 
         Private TITLE As String = "File Wipe 2.0"
-        Private WithEvents Timer As New System.Timers.Timer
+        Private WithEvents Timer As New System.Timers.Timer With {.SynchronizingObject = Me}
         ''' <summary>
         ''' Stays False until the fade reaches zero opacity, so the first close request always
         ''' starts the fade.
@@ -35,6 +35,7 @@ Public Class frmRegForm
         If Me.Opacity = 0 Then
             ' This has to be set before Close, or Closing would cancel the close again.
             blnClose = True
+            Timer.Enabled = False
             Me.Close()
         End If
     End Sub

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Public Class frmRegReminder
 
-    Private WithEvents Timer As New System.Timers.Timer
+    Private WithEvents Timer As New System.Timers.Timer With {.SynchronizingObject = Me}
     ''' <summary>
     ''' Lets the second Closing go through once the fade has finished.
     ''' </summary>
@@ -25,6 +25,7 @@ Public Class frmRegReminder
         If Me.Opacity = 0 Then
             ' This is set before Close so the Closing handler does not cancel again.
             blnClose = True
+            Timer.Enabled = False
             Me.Close()
         End If
     End Sub
@@ -94,6 +95,7 @@ Public Class frmRegReminder
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim regForm As New frmRegForm
         regForm.ShowDialog()
+        regForm.Dispose()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

@@ -38,6 +38,8 @@ Public Class frmSettings
         RegKey2 = RegKey.CreateSubKey("FileDestroyer")
         RegKey2.SetValue("ShredMethod", cboMethod.SelectedIndex)
         RegKey2.SetValue("Passes", txtPasses.Text)
+        RegKey2.Close()
+        RegKey.Close()
         Me.Close()
     End Sub
 
@@ -54,6 +56,8 @@ Public Class frmSettings
         If RegKey2.GetValue("ShredMethod") <> 3 Then
             txtPasses.Enabled = False
         End If
+        RegKey2.Close()
+        RegKey.Close()
         Dim ProductName As String
         Dim RegistrationCode As String
         ProductName = "File_Wipe"

@@ -46,14 +46,79 @@ Public Class FormTests
         Assert.Equal("Paint-Recent-Files", Main.lvFiles.Items(0).SubItems(1).Text)
     End Sub
 
+    Private Sub Drop(ByVal Main As frmMain, ByVal ParamArray Paths As String())
+        Dim Dropped As New DataObject(DataFormats.FileDrop, Paths)
+        GetType(Control).GetMethod("OnDragDrop", HIDDEN).Invoke(Main.lvFiles, {New DragEventArgs(Dropped, 0, 0, 0, DragDropEffects.All, DragDropEffects.All)})
+    End Sub
+
+    ''' <summary>Pumps the window's messages until Done or ten seconds.</summary>
+    Private Sub WaitFor(ByVal Done As Func(Of Boolean))
+        Dim Deadline As Date = Now.AddSeconds(10)
+        Do Until Done() OrElse Now > Deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
     <Fact>
     Public Sub DroppedPathsAreTaggedAndListedOnce()
+        Dim Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString())).FullName
+        Dim Report As String = IO.Path.Combine(Folder, "report.txt")
+        Dim Notes As String = IO.Path.Combine(Folder, "notes")
+        Dim Photos As String = IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "photos.2024")).FullName
+        IO.File.WriteAllText(Report, "")
+        IO.File.WriteAllText(Notes, "")
         Dim Main As New frmMain
-        Dim Dropped As New DataObject(DataFormats.FileDrop, New String() {"C:\docs\report.txt", "C:\docs\old", "C:\docs\report.txt"})
-        GetType(Control).GetMethod("OnDragDrop", HIDDEN).Invoke(Main.lvFiles, {New DragEventArgs(Dropped, 0, 0, 0, DragDropEffects.All, DragDropEffects.All)})
-        Assert.Equal(2, Main.lvFiles.Items.Count)
-        Assert.Equal("File", Main.lvFiles.Items(0).SubItems(1).Text)
-        Assert.Equal("Folder", Main.lvFiles.Items(1).SubItems(1).Text)
+        Drop(Main, Report, Folder, Report, Notes, Photos)
+        Assert.Equal({"File", "Folder", "File", "Folder"}, From Row As ListViewItem In Main.lvFiles.Items Select Row.SubItems(1).Text)
+    End Sub
+
+    ''' <summary>
+    ''' As under a debugger, touching a control from another thread throws. A run keeps the list fixed
+    ''' until it ends, then gives the controls back; message boxes are answered Yes.
+    ''' </summary>
+    <Fact>
+    Public Sub ShredRunKeepsTheListFixedAndEndsOnTheWindowThread()
+        Dim Target As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(Target, "secret")
+        Dim Main As New frmMain
+        Dim MainHandle As IntPtr = Main.Handle
+        Drop(Main, Target)
+        Dim Answer As New Timer With {.Interval = 50, .Enabled = True}
+        AddHandler Answer.Tick, Sub()
+                                    For Each Box As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                        If Box.Modal Then Box.DialogResult = DialogResult.Yes
+                                    Next
+                                End Sub
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            GetType(Control).GetMethod("OnClick", HIDDEN).Invoke(Main.Button2, {EventArgs.Empty})
+            Assert.Equal("      Cancel", Main.Button2.Text)
+            Assert.False(Main.Button7.Enabled Or Main.Button1.Enabled Or Main.Button9.Enabled Or Main.lvFiles.AllowDrop)
+            WaitFor(Function() Main.Button2.Text = "      Shred Files")
+            Assert.Equal(0, Main.lvFiles.Items.Count)
+            Assert.True(Main.Button7.Enabled And Main.Button1.Enabled And Main.Button9.Enabled And Main.lvFiles.AllowDrop)
+            Assert.False(IO.File.Exists(Target))
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+            Answer.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Close fades each form out on its own thread, then it is gone.</summary>
+    <Fact>
+    Public Sub ClosedFormsFadeOutAndGo()
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            For Each Faded As Form In {New frmMain, New frmRegReminder, New frmRegForm}
+                Dim FormHandle As IntPtr = Faded.Handle
+                Faded.Close()
+                WaitFor(Function() Faded.IsDisposed)
+                Assert.True(Faded.IsDisposed, Faded.Name)
+            Next
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
     End Sub
 
     <Fact>
