@@ -22,7 +22,7 @@ Public Class frmSettings
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Only an empty box is rejected. Any other text is saved as typed.
         If txtPasses.Text = "" Then
-            MsgBox("Please enter the number of passes to overwrite the data!", 64, "Error")
+            MsgBox("Please enter the number of passes to overwrite the data!", MsgBoxStyle.Information, "Error")
         Else
             Call SaveSettings()
         End If
