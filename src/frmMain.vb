@@ -181,16 +181,16 @@ Public Class frmMain
         frmSet.ShowDialog()
     End Sub
     Private Sub LoadSettings()
-        Dim SubKey, strSubKey As RegistryKey
+        Dim SubKey, SoftwareKey As RegistryKey
         Try
-            strSubKey = Registry.LocalMachine.OpenSubKey("Software")
-            SubKey = strSubKey.OpenSubKey("FileDestroyer")
+            SoftwareKey = Registry.LocalMachine.OpenSubKey("Software")
+            SubKey = SoftwareKey.OpenSubKey("FileDestroyer")
             ' Val returns 0 for a missing key or value or a non-numeric value, and 0 falls back to
             ' 2 passes.
             OverwritePasses = Val(SubKey?.GetValue("Passes"))
             If OverwritePasses = Nothing Then OverwritePasses = 2
             SubKey?.Close()
-            strSubKey.Close()
+            SoftwareKey.Close()
 
         Catch
             MsgBox(Err.Description)
@@ -262,7 +262,7 @@ Public Class frmMain
                     End Select
                     ' Cancellation is only checked here between items, after the Shredder call for
                     ' the current item returns.
-                    If oShred.CancelOperation = IsChecked Then
+                    If oShred.CancelOperation Then
                         ' The controls are changed on the window's own thread.
                         Invoke(Sub()
                                    Button2.Text = "      Shred Files"
