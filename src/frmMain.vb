@@ -104,10 +104,7 @@ Public Class frmMain
             ' while the loop walks it by index.
             Button8.Enabled = False
             Button6.Enabled = False
-            Button7.Enabled = False
-            Button1.Enabled = False
-            Button9.Enabled = False
-            lvFiles.AllowDrop = False
+            EnableAdding(False)
             Me.Cursor = Cursors.WaitCursor
             ' Shredding runs on its own thread. This keeps the form responsive, so the Cancel
             ' click can set CancelOperation while the loop runs.
@@ -269,10 +266,7 @@ Public Class frmMain
                                    Button8.Enabled = True
                                    Button6.Enabled = True
                                    Button2.Enabled = True
-                                   Button7.Enabled = True
-                                   Button1.Enabled = True
-                                   Button9.Enabled = True
-                                   lvFiles.AllowDrop = True
+                                   EnableAdding(True)
                                    Me.Cursor = Cursors.Default
                                    ' UserCanceled is set by oShred_CanceledOperation. When that handler has
                                    ' already shown the message, it is not shown a second time here.
@@ -291,10 +285,7 @@ Public Class frmMain
                                    Button2.Text = "      Shred Files"
                                    Button8.Enabled = True
                                    Button6.Enabled = True
-                                   Button7.Enabled = True
-                                   Button1.Enabled = True
-                                   Button9.Enabled = True
-                                   lvFiles.AllowDrop = True
+                                   EnableAdding(True)
                                    Me.Cursor = Cursors.Default
                                    MsgBox("Finished Shredding")
                                    lvFiles.Items.Clear()
@@ -312,10 +303,7 @@ Public Class frmMain
                        Button8.Enabled = True
                        Button6.Enabled = True
                        Button2.Enabled = True
-                       Button7.Enabled = True
-                       Button1.Enabled = True
-                       Button9.Enabled = True
-                       lvFiles.AllowDrop = True
+                       EnableAdding(True)
                        Me.Cursor = Cursors.Default
                        MsgBox(ex.Message, MsgBoxStyle.Critical)
                    End Sub)
@@ -484,10 +472,7 @@ Public Class frmMain
             Button2.Text = "      Shred Files"
             Button8.Enabled = True
             Button6.Enabled = True
-            Button7.Enabled = True
-            Button1.Enabled = True
-            Button9.Enabled = True
-            lvFiles.AllowDrop = True
+            EnableAdding(True)
             Me.Cursor = Cursors.Default
             MsgBox("Finished Shredding")
             lvFiles.Items.Clear()
@@ -621,15 +606,19 @@ Public Class frmMain
         Button8.Enabled = True
         Button6.Enabled = True
         Button2.Enabled = True
-        Button7.Enabled = True
-        Button1.Enabled = True
-        Button9.Enabled = True
-        lvFiles.AllowDrop = True
+        EnableAdding(True)
         UserCanceled = True
         Me.Cursor = Cursors.Default
         MsgBox("Operation Cancelled!", MsgBoxStyle.Exclamation, "Information")
         lvFiles.Items.Clear()
         CurrentListItem = 0
+    End Sub
+    ''' <summary>Add File, Add Folder, Add Cleaner and dropping are off while a shred runs.</summary>
+    Private Sub EnableAdding(ByVal Enabled As Boolean)
+        Button7.Enabled = Enabled
+        Button1.Enabled = Enabled
+        Button9.Enabled = Enabled
+        lvFiles.AllowDrop = Enabled
     End Sub
     Private Sub ClearStatus()
         On Error Resume Next
